@@ -607,6 +607,7 @@ Public Class FF5e
             ' The first pass consumed the file, so it is reopened on handle 2 and read from the
             ' start with the dialogue count now known.
             FileOpen(2, script_original, OpenMode.Input)
+            linea_de_texto = ""
             ' A script with no "<END>" line gives numero_dialogos 0 and empty arrays, and reading
             ' index 0 below then raises IndexOutOfRangeException.
             ReDim texto_dialogos(numero_dialogos - 1)
