@@ -2,10 +2,10 @@
 ''' One test for each job of the program, through its own window, menus and dialogs.
 ''' </summary>
 Public Class Trabajos
-    Public Const INGLES As String = "Hola*" & vbCrLf & "mundo<END>" & vbCrLf & vbCrLf & "Adios<END>" & vbCrLf & vbCrLf & "Tres<END>" & vbCrLf & vbCrLf & "[$7B]  "
-    Public Const DIALOGO1 As String = vbCrLf & "Hola*" & vbCrLf & "mundo<END>" & vbCrLf
+    Private Const INGLES As String = "Hola*" & vbCrLf & "mundo<END>" & vbCrLf & vbCrLf & "Adios<END>" & vbCrLf & vbCrLf & "Tres<END>" & vbCrLf & vbCrLf & "[$7B]  "
+    Private Const DIALOGO1 As String = vbCrLf & "Hola*" & vbCrLf & "mundo<END>" & vbCrLf
 
-    Public Shared Sub AbrirIngles(ByVal f As FF5e)
+    Private Shared Sub AbrirIngles(ByVal f As FF5e)
         Pulsar(Sub() f.AbrirScriptEnInglésToolStripMenuItem.PerformClick(), Archivo("ingles.txt", INGLES))
     End Sub
 
