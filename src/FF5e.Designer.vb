@@ -476,6 +476,7 @@ Partial Class FF5e
       '
       'no
       '
+      Me.no.Enabled = False
       Me.no.Location = New System.Drawing.Point(383, 113)
       Me.no.Name = "no"
       Me.no.Size = New System.Drawing.Size(154, 23)
@@ -485,6 +486,7 @@ Partial Class FF5e
       '
       'foward
       '
+      Me.foward.Enabled = False
       Me.foward.Location = New System.Drawing.Point(568, 84)
       Me.foward.Name = "foward"
       Me.foward.Size = New System.Drawing.Size(154, 23)
@@ -519,6 +521,7 @@ Partial Class FF5e
       '
       'back
       '
+      Me.back.Enabled = False
       Me.back.Location = New System.Drawing.Point(383, 84)
       Me.back.Name = "back"
       Me.back.Size = New System.Drawing.Size(154, 23)

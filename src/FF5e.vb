@@ -56,13 +56,12 @@ Public Class FF5e
     End Sub
 
     Private Sub txtmodificado_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtmodificado.TextChanged
-        ' While the insert-script menu item has CheckOnClick set, edits are neither copied into
-        ' the dialogue array nor counted.
-        If AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = True Then
+        ' While the insert-script menu item has CheckOnClick set, or before an English script is
+        ' open, edits are neither copied into the dialogue array nor counted.
+        If AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = True Or dialogo = 0 Then
         Else
             ' Any assignment to txtmodificado.Text runs this line, including the clears in the
-            ' block and clear-screen handlers. The array must already be sized and dialogo at
-            ' least 1.
+            ' clear-screen handlers; the block handlers set CheckOnClick around theirs.
             texto_dialogos_modificados(dialogo - 1) = txtmodificado.Text
             Dim bytes_cambio As Integer
             Dim ipos As Integer
@@ -123,7 +122,9 @@ Public Class FF5e
     Private Sub Bloque1EspañolToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bloque1EspañolToolStripMenuItem.Click
         ' The block number is recorded here so a later insertion uses the matching start address.
         txtbloque_actual.Text = 1
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = True
         txtmodificado.Text = ""
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = False
         etiqueta7.Text = 0
         If (Caja_texto.Text <> "") Then
             ' This message appears before the ROM and table checks, so it can show even when the
@@ -156,7 +157,9 @@ Public Class FF5e
 
     Private Sub Bloque2EspañolToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bloque2EspañolToolStripMenuItem.Click
         txtbloque_actual.Text = 2
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = True
         txtmodificado.Text = ""
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = False
         etiqueta7.Text = 0
         If (Caja_texto.Text <> "") Then
             MsgBox("Comienza el dumpeo del bloque 2. Por favor, espere...")
@@ -185,7 +188,9 @@ Public Class FF5e
 
     Private Sub Bloque3EspañolToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bloque3EspañolToolStripMenuItem.Click
         txtbloque_actual.Text = 3
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = True
         txtmodificado.Text = ""
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = False
         etiqueta7.Text = 0
         If (Caja_texto.Text <> "") Then
             MsgBox("Comienza el dumpeo del bloque 3. Por favor, espere...")
@@ -214,7 +219,9 @@ Public Class FF5e
 
     Private Sub Miscelania1ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Miscelania1ToolStripMenuItem1.Click
         txtbloque_actual.Text = 4
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = True
         txtmodificado.Text = ""
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = False
         etiqueta7.Text = 0
         If (Caja_texto.Text <> "") Then
             MsgBox("Comienza el dumpeo del bloque 4. Por favor, espere...")
@@ -244,7 +251,9 @@ Public Class FF5e
 
     Private Sub Miscelania2ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Miscelania2ToolStripMenuItem1.Click
         txtbloque_actual.Text = 5
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = True
         txtmodificado.Text = ""
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = False
         etiqueta7.Text = 0
         If (Caja_texto.Text <> "") Then
             MsgBox("Comienza el dumpeo del bloque 5. Por favor, espere...")
@@ -274,7 +283,9 @@ Public Class FF5e
 
     Private Sub Miscelania3ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Miscelania3ToolStripMenuItem1.Click
         txtbloque_actual.Text = 6
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = True
         txtmodificado.Text = ""
+        AbrirScriptAInsertarToolStripMenuItem.CheckOnClick = False
         etiqueta7.Text = 0
         If (Caja_texto.Text <> "") Then
             MsgBox("Comienza el dumpeo del bloque 6. Por favor, espere...")
@@ -332,7 +343,7 @@ Public Class FF5e
             MsgBox("Por favor, abra el script original antes de abrir el script a traducir")
             Return
         End If
-        abrir2.ShowDialog()
+        If abrir2.ShowDialog() <> DialogResult.OK Then Return
         If Err.Number = 75 Then
             Return
         End If
@@ -381,7 +392,7 @@ Public Class FF5e
     Private Sub GuardarCambiosEnElScriptTraducidoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GuardarCambiosEnElScriptTraducidoToolStripMenuItem.Click
         Dim i As Integer
 
-        guardar.ShowDialog()
+        If guardar.ShowDialog() <> DialogResult.OK Then Return
         If guardar.FileName = "" Then
             Return
         End If
@@ -476,10 +487,13 @@ Public Class FF5e
     End Sub
 
     ''' <summary>
-    ''' Same insertion as the menu item, except that it does not check for an empty block number and
-    ''' keeps the ROM path afterwards.
+    ''' Same insertion as the menu item, except that it keeps the ROM path afterwards.
     ''' </summary>
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
+        If txtbloque_actual.Text = "" Then
+            MsgBox("Por favor escoja en qué bloque va a insertar éste script")
+            Return
+        End If
         If Caja_texto.Text <> "" Then
             MsgBox("Comienza la inserción del bloque 1. Por favor, espere...")
         End If
@@ -558,7 +572,7 @@ Public Class FF5e
 
     Private Sub AbrirScriptEnInglésToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AbrirScriptEnInglésToolStripMenuItem.Click
         codigo = "<END>"
-        abrir1.ShowDialog()
+        If abrir1.ShowDialog() <> DialogResult.OK Then Return
         If Err.Number = 75 Then
             Return
         End If
@@ -636,6 +650,7 @@ Public Class FF5e
             Next
             etiqueta7.Text = "" & dialogo
             etiqueta5.Text = "" & numero_dialogos
+            If dialogo = numero_dialogos Then foward.Enabled = False
             txtscript_ingles.Text = texto_dialogos(0)
 
             txtmodificado.Text = texto_dialogos_modificados(0)
@@ -704,9 +719,9 @@ Private Sub no_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     Dim tempexample2 As String
     Dim diatemp As Integer
         Dim textodialogos As String = txtbuscar.Text
-        ' The text is compared to an Integer through late-bound conversion; empty or non-numeric
-        ' text raises InvalidCastException.
-        If textodialogos > numero_dialogos Then
+        ' The text is compared to an Integer through late-bound conversion, once it is known to be
+        ' a number.
+        If Not IsNumeric(textodialogos) OrElse textodialogos > numero_dialogos OrElse textodialogos < 1 Then
             MsgBox("¡¡Has sobrepasado el máximo de diálogos existentes!!")
             Return
         End If
@@ -738,8 +753,8 @@ End Sub
     End Sub
 
     Private Sub GuardarDUMPEOSDESCRIPTDesdeLaCajaDeInserciónToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GuardarDUMPEOSDESCRIPTDesdeLaCajaDeInserciónToolStripMenuItem.Click
-        guardar.ShowDialog()
-        ' A failure while writing jumps to L0, which ends the method without a message.
+        If guardar.ShowDialog() <> DialogResult.OK Then Return
+        ' A failure while writing jumps to L0, which closes the file and shows the error.
         On Error GoTo L0
         If guardar.FileName <> "" Then
             FileOpen(1, guardar.FileName, OpenMode.Output)
@@ -748,7 +763,9 @@ End Sub
             MsgBox("¡Has guardado tu Script en formato .FF5")
         End If
 L0:
+        FileClose(1)
         If Err.Number = 0 Then Exit Sub
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub SalirToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click

@@ -77,7 +77,7 @@ Module Procesos
                 End If
                 m = m + 1
 
-            Loop Until m > 999
+            Loop Until m > 4000
             hexa1 = ""
         Next
         m3 = 0
@@ -165,8 +165,8 @@ Module Procesos
 
         cadena_insertar = FF5e.txtmodificado1.Text
         Dim temp1 As Long
-        If Len(cadena_insertar) <> EOF(1) Then
-            For temp1 = 1 To EOF(1) - Len(cadena_insertar)
+        If Len(cadena_insertar) <> LOF(1) Then
+            For temp1 = 1 To LOF(1) - Len(cadena_insertar)
                 cadena_insertar = cadena_insertar & " "
             Next
         End If
@@ -182,6 +182,8 @@ Module Procesos
 
 
         '********************************************************************************************
+        ' An insertion that failed before its FileClose may have left number 2 open.
+        FileClose(2)
         FileOpen(2, Caja_texto, OpenMode.Binary)
         a = 0
         a1 = 0
@@ -199,9 +201,9 @@ Module Procesos
 
                     y = y + 1
                     p3 = "&H" & cadena_value1(b22)
-                    ' p3 is an Integer, so the "&H" string becomes the numeric code before it is
-                    ' written. code moves on by one byte per code.
-                    FilePut(2, p3, code + 1)
+                    ' p3 is an Integer, so the "&H" string becomes the numeric code; only its low
+                    ' byte is written, since code moves on by one byte per code.
+                    FilePut(2, CByte(p3 And &HFF), code + 1)
                     code += 1
                     a5 = a5 + 2
                     s4 = ""
@@ -210,19 +212,22 @@ Module Procesos
                     Exit For 'empezar en un nuevo bucle.........
                 End If
             Next
+            ' A pair that ends the text leaves nothing more to read.
+            If a5 >= UBound(maximumS) Then Exit For
 
             ' A whole "<...>" tag is collected and looked up as one table value. a5 is left on the
-            ' ">".
+            ' ">"; a tag that the text never closes ends the insertion.
             If maximumS(a5) = "<" Then
                 s2 = ""
                 k2 = ""
-                While s2 <> ">"
+                While s2 <> ">" And a5 < UBound(maximumS)
                     s2 = maximumS(a5)
                     k2 = k2 + s2
                     a5 = a5 + 1
 
                     If s2 = ">" Then a5 = a5 - 1
                 End While
+                If s2 <> ">" Then Exit For
 
                 For a1 = 0 To 4000
                     ' The search stops at the first empty table slot.
@@ -231,7 +236,7 @@ Module Procesos
 
                         y = y + 1
                         p1 = "&H" & cadena_value1(a1)
-                        FilePut(2, p1, code + 1)
+                        FilePut(2, CByte(p1 And &HFF), code + 1)
                         code += 1
                         Exit For 'empezar en un nuevo bucle...
                     End If
@@ -243,13 +248,14 @@ Module Procesos
             '*****************************************************************************************************************************
             If maximumS(a5) = "[" Then
                 c2 = ""
-                While c1 <> "]"
+                While c1 <> "]" And a5 < UBound(maximumS)
                     c1 = maximumS(a5)
                     c2 = c2 + c1
                     a5 = a5 + 1
 
                     If c1 = "]" Then a5 = a5 - 1
                 End While
+                If c1 <> "]" Then Exit For
 
                 ' "[$4F]" becomes "4F", which is written as a raw byte whether or not the table
                 ' has it.
@@ -263,7 +269,7 @@ Module Procesos
 
                         y = y + 1
                         p1 = "&H" & c2
-                        FilePut(2, p1, code + 1)
+                        FilePut(2, CByte(p1 And &HFF), code + 1)
                         code += 1
                         Exit For 'empezar en un nuevo bucle...
                     End If
@@ -274,13 +280,14 @@ Module Procesos
 
             If maximumS(a5) = "{" Then
                 corchete = ""
-                While corchete1 <> "}"
+                While corchete1 <> "}" And a5 < UBound(maximumS)
                     corchete1 = maximumS(a5)
                     corchete = corchete + corchete1
                     a5 = a5 + 1
 
                     If corchete1 = "}" Then a5 = a5 - 1
                 End While
+                If corchete1 <> "}" Then Exit For
 
                 For a2 = 0 To 4000
                     If cadena_value2(a2) = Nothing Then Exit For
@@ -293,9 +300,9 @@ Module Procesos
                         mihexax1 = "&H" & mihexa1
                         mihexa2 = Right(cadena_value1(a2), Len(cadena_value1(a2)) - 2)
                         mihexax2 = "&H" & mihexa2
-                        FilePut(2, mihexax1, code + 1)
+                        FilePut(2, CByte(mihexax1 And &HFF), code + 1)
                         code += 1
-                        FilePut(2, mihexax2, code + 1)
+                        FilePut(2, CByte(mihexax2 And &HFF), code + 1)
                         code += 1
 
                         Exit For 'empezar en un nuevo bucle...
@@ -315,7 +322,7 @@ Module Procesos
 
                     y = y + 1
                     p3 = "&H" & cadena_value1(L)
-                    FilePut(2, p3, code + 1)
+                    FilePut(2, CByte(p3 And &HFF), code + 1)
                     code += 1
                     Exit For
                 End If
@@ -397,9 +404,8 @@ Module Procesos
                 ' Worked example: a zero at A3 = 2163300 gives 2163301 + 12582912 - 512 =
                 ' 14745701.
                 pp1 = segundo_punto - pp
-                ' pp1 is a Long, so each write covers eight bytes. Because A6 then moves on by
-                ' only three, the next write overwrites all but the low three bytes of this one.
-                FilePut(1, pp1, A6 + 1)
+                ' Each slot holds the low three bytes of pp1, low byte first.
+                FilePut(1, BitConverter.GetBytes(pp1).Take(3).ToArray(), A6 + 1)
                 A6 += 3
             End If
         Next

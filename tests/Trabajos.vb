@@ -57,10 +57,16 @@ Public Class Trabajos
     Sub Dumpear_descodifica_el_bloque_por_la_tabla()
         EnVentana(Sub(f)
                       Cargar(f, Rom("rom.smc", 2556416, &H41, &H42, 1, &H43, 0, &H7B, &H12, &H34, &HA, &HB, &H80, 5, 0), Tabla())
+                      AbrirIngles(f)
+                      f.txtmodificado.Text = "uno"
                       Assert.Equal({"Comienza el dumpeo del bloque 4. Por favor, espere...", "¡¡Has Dumpeado el bloque miscelania de texto en la Caja!!"}, Pulsar(Sub() f.Miscelania1ToolStripMenuItem1.PerformClick()))
                       Assert.Equal("AB*" & vbCrLf & "C<END>" & vbCrLf & vbCrLf & "[$7B]Q{ab}xy<Nombre><END>" & vbCrLf & vbCrLf & Space(118), f.txtmodificado1.Text)
                       Assert.Equal("2", f.TextBox1.Text)
                       Assert.Equal("4", f.txtbloque_actual.Text)
+                      ' Clearing the translated box for the dump keeps the dialogue's translation.
+                      Dim ruta = Path.Combine(carpeta, "tras_dumpeo.FF5")
+                      Pulsar(Sub() f.GuardarCambiosEnElScriptTraducidoToolStripMenuItem.PerformClick(), ruta)
+                      Assert.StartsWith("uno" & vbCrLf & "Adios", File.ReadAllText(ruta))
                   End Sub)
     End Sub
 
@@ -71,6 +77,9 @@ Public Class Trabajos
                       Dim ruta = Path.Combine(carpeta, "dumpeo.FF5")
                       Assert.Equal({"¡Has guardado tu Script en formato .FF5"}, Pulsar(Sub() f.GuardarDUMPEOSDESCRIPTDesdeLaCajaDeInserciónToolStripMenuItem.PerformClick(), ruta))
                       Assert.Equal(f.txtmodificado1.Text, File.ReadAllText(ruta))
+                      f.txtmodificado1.Text = "otro"
+                      Assert.Empty(Pulsar(Sub() f.GuardarDUMPEOSDESCRIPTDesdeLaCajaDeInserciónToolStripMenuItem.PerformClick(), ""))
+                      Assert.NotEqual("otro", File.ReadAllText(ruta))
                   End Sub)
     End Sub
 
@@ -99,12 +108,20 @@ Public Class Trabajos
                       f.txtbuscar.Text = "3"
                       f.no.PerformClick()
                       Assert.Equal(vbCrLf & "Fin<END>" & vbCrLf & vbCrLf, f.txtmodificado.Text)
+                      ' Cancelling either open again keeps what was edited.
+                      f.txtmodificado.Text = "editado"
+                      Pulsar(Sub() f.Abrir_script.PerformClick(), "")
+                      Pulsar(Sub() f.AbrirScriptEnInglésToolStripMenuItem.PerformClick(), "")
+                      Assert.Equal("editado", f.txtmodificado.Text)
                   End Sub)
     End Sub
 
     <Fact>
     Sub Siguiente_anterior_y_buscar_cambian_de_dialogo_y_guardan_lo_editado()
         EnVentana(Sub(f)
+                      ' Before a script is open, the buttons wait and typing is not stored.
+                      Assert.False(f.foward.Enabled Or f.back.Enabled Or f.no.Enabled)
+                      f.txtmodificado.Text = "antes"
                       AbrirIngles(f)
                       Assert.False(f.back.Enabled)
                       f.txtmodificado.Text = "uno"
@@ -124,6 +141,8 @@ Public Class Trabajos
                       f.txtbuscar.Text = "4"
                       Assert.Equal({"¡¡Has sobrepasado el máximo de diálogos existentes!!"}, Pulsar(Sub() f.no.PerformClick()))
                       Assert.Equal("1", f.etiqueta7.Text)
+                      Pulsar(Sub() f.AbrirScriptEnInglésToolStripMenuItem.PerformClick(), Archivo("solo.txt", "Solo<END>" & vbCrLf & vbCrLf))
+                      Assert.False(f.foward.Enabled)
                   End Sub)
     End Sub
 
@@ -172,6 +191,9 @@ Public Class Trabajos
                       Dim ruta = Path.Combine(carpeta, "guardado.FF5")
                       Assert.Equal({"¡¡Se ha guardado el script!!"}, Pulsar(Sub() f.GuardarCambiosEnElScriptTraducidoToolStripMenuItem.PerformClick(), ruta))
                       Assert.Equal("uno" & vbCrLf & "Adios<END>" & vbCrLf & vbCrLf & "Tres<END>" & vbCrLf, File.ReadAllText(ruta))
+                      f.txtmodificado.Text = "dos"
+                      Assert.Empty(Pulsar(Sub() f.GuardarCambiosEnElScriptTraducidoToolStripMenuItem.PerformClick(), ""))
+                      Assert.StartsWith("uno", File.ReadAllText(ruta))
                   End Sub)
     End Sub
 
@@ -219,9 +241,9 @@ Public Class Trabajos
                       f.txtbloque_actual.Text = "1"
                       Assert.Equal({"Comienza la inserci{on del bloque de texto. Por favor, espere...", "¡¡Acabas de insertar tu script exitosamente, por favor espere...!!", "¡¡¡¡¡Acabas de recalcular los punteros de tu ROM de Final Fantasy V!!!!!"}, Pulsar(Sub() f.InsertarElScriptYCalcularPunterosRespectivamenteToolStripMenuItem.PerformClick()))
                       Dim datos = File.ReadAllBytes(rom)
-                      Assert.Equal(New Byte() {&H41, &H42, 1, &H43, 0, &H7B, &HA, &HB, &H80, 5, 0}, datos.Skip(2163200).Take(11))
+                      Assert.Equal(New Byte() {&H41, &H42, 1, &H43, 0, &H7B, &HA, &HB, &H80, 5, 0, &HFF, &HFF, &HFF}, datos.Skip(2163200).Take(14))
                       ' The first slot stays; the next ones point past each end byte, plus C00000 less 512.
-                      Assert.Equal(New Byte() {&HFF, &HFF, &HFF, 5, 0, &HE1, &HB, 0, &HE1}, datos.Skip(2102768).Take(9))
+                      Assert.Equal(New Byte() {&HFF, &HFF, &HFF, 5, 0, &HE1, &HB, 0, &HE1, &HFF, &HFF, &HFF}, datos.Skip(2102768).Take(12))
                       Assert.Equal("", f.Caja_texto.Text)
                   End Sub)
     End Sub
@@ -231,6 +253,7 @@ Public Class Trabajos
         EnVentana(Sub(f)
                       Dim rom = Interfaz.Rom("boton5.smc", 0)
                       ParaInsertar(f, rom, "A<END>" & vbCrLf)
+                      Assert.Equal({"Por favor escoja en qué bloque va a insertar éste script"}, Pulsar(Sub() f.ToolStripButton5.PerformClick()))
                       Dim inicios = {2163200, 2228736, 2294272}
                       Dim punteros = {2102768, 2105441, 2108180}
                       For b = 1 To 3
@@ -242,6 +265,13 @@ Public Class Trabajos
                           Assert.Equal(New Byte() {puntero And &HFF, (puntero >> 8) And &HFF, puntero >> 16}, datos.Skip(punteros(b - 1) + 3).Take(3))
                       Next
                       Assert.Equal(rom, f.Caja_texto.Text)
+                      ' Text shorter than the script's file is padded with spaces; a tag left open ends it.
+                      f.txtmodificado1.Text = "C" & vbCrLf
+                      Assert.Equal(3, Pulsar(Sub() f.ToolStripButton5.PerformClick()).Count)
+                      Assert.Equal(New Byte() {&H43, &HFF}, File.ReadAllBytes(rom).Skip(2294272).Take(2))
+                      f.txtmodificado1.Text = "A<Nom"
+                      Assert.Equal(3, Pulsar(Sub() f.ToolStripButton5.PerformClick()).Count)
+                      Assert.Equal(New Byte() {&H41, &HFF}, File.ReadAllBytes(rom).Skip(2294272).Take(2))
                   End Sub)
     End Sub
 
