@@ -7,10 +7,8 @@ Public Class FF5e
     Dim numero_dialogos As Integer
     Dim bytes_script As Integer
     Dim bytes_script_modificado As Integer
-    Dim bytes_mas_menos As Integer
     Dim script_original As String
     Dim script_modificado As String
-    Dim mensaje As String
     Dim linea_de_texto As String
     ''' <summary>
     ''' English entries; texto_dialogos_modificados has the same length and holds the translation of
@@ -63,12 +61,9 @@ Public Class FF5e
             ' Any assignment to txtmodificado.Text runs this line, including the clears in the
             ' clear-screen handlers; the block handlers set CheckOnClick around theirs.
             texto_dialogos_modificados(dialogo - 1) = txtmodificado.Text
-            Dim bytes_cambio As Integer
             Dim ipos As Integer
-            Dim texto_script_ingles_temp() As String
             bytes_script = Len(txtscript_ingles.Text)
             bytes_script_modificado = Len(txtmodificado.Text)
-            Dim pos As Integer
             ' Counts each line break as one byte instead of the two characters Len sees, so both
             ' counts match the script's own line-per-byte layout. Example: "AB" & vbNewLine & "CD"
             ' has Len 6 and one break, giving 5. With no break at all, one is still subtracted.
@@ -323,8 +318,6 @@ Public Class FF5e
 
         Dim search As String
         Dim pos As Integer
-        Dim lu As Integer
-        Dim busqueda As String
         Dim start As Integer = 1
         txtmodificado.Focus()
         search = "<END>"
@@ -593,7 +586,6 @@ Public Class FF5e
             back.Enabled = False
             linea_de_texto = ""
             Dim lenx2 As Integer
-            Dim temp As String
             Do While (EOF(1) = False)
                 If (InStr(linea_de_texto, codigo) <> 0) Then
                     numero_dialogos = numero_dialogos + 1
@@ -716,7 +708,6 @@ Public Class FF5e
 Private Sub no_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles no.Click
 
     Labelxd.Text = ""
-    Dim tempexample2 As String
     Dim diatemp As Integer
         Dim textodialogos As String = txtbuscar.Text
         ' The text is compared to an Integer through late-bound conversion, once it is known to be

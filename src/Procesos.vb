@@ -1,19 +1,9 @@
 Module Procesos
-    Dim hexxa, hexxa2, value, value2, valuetemp2, valuetemp, valortemp, valortem2 As String
-    Dim contador, contador2, contador3 As Integer
-    Dim cadena_value1(4000), cadena_value2(4000), cadena_especial(4000), cadena_especial2(4000) As String
+    Dim hexxa, value As String
+    Dim contador, contador2 As Integer
+    Dim cadena_value1(4000), cadena_value2(4000) As String
     Dim maximumS() As String
-    Dim p1, p1a, p2, p2a As String
-    Dim mitabla(1500) As String
     Dim cadena_global(900000) As Byte
-    Dim vatemporal1, vatemporal2, vatemporala, vatemporalb, primerpuntero, primerpunteroa, temporalpp, temporalppa As String
-    Dim sumatemporal As Integer
-    Dim beta1, beta2, ppresta, ppresta2, ppresta3, ppresta4 As String
-    Dim totalcontador As Integer
-    Dim codigo_END As String
-    Dim chain_valor1(4000), chain_valor2(4000), chain_special(4000), chain_special2(4000) As String
-    Dim mitabla2(1500) As String
-    Dim cadena_global2(90000) As Byte
     Public Function Visualizar(ByVal code As Long, ByVal Caja_texto As String, ByVal Length As Long) As String
 
         Dim FF5e As FF5e = My.Forms.FF5e

@@ -6,7 +6,6 @@ Public Class search
     Dim posicion2 As Integer
     Dim posicion1a As Integer
     Dim posicion2a As Integer
-    Dim tposicion As Integer
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         posicion1a = 1
