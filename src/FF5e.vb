@@ -16,8 +16,6 @@ Public Class FF5e
     ''' </summary>
     Dim texto_dialogos() As String
     Dim texto_dialogos_modificados() As String
-    Dim texto_es_modificado As Boolean
-    Dim abrirtemp As String
     Dim codigo As String
 
     Private Sub SalirToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -401,8 +399,6 @@ Public Class FF5e
             Next
         End If
         MsgBox("¡¡Se ha guardado el script!!")
-        ' The flag is cleared only here, after a save to a file.
-        texto_es_modificado = False
         FileClose(1)
 
     End Sub
@@ -432,7 +428,6 @@ Public Class FF5e
         End If
         Dim cabeza As Long
         Dim cola As Long
-        Dim time As Integer
         ' The block number comes from the text box and is converted to a number for the
         ' comparison. Only blocks 1 to 3 have an insert branch.
         If txtbloque_actual.Text = 1 Then
@@ -442,7 +437,6 @@ Public Class FF5e
                 MsgBox("La dirección inicial no puede ser mayor que la final =)")
                 Return
             End If
-            time = cola - cabeza
             Call inserting(cabeza, Caja_texto6.Text, Caja_texto.Text)
             Call punteros()
         End If
@@ -453,7 +447,6 @@ Public Class FF5e
                 MsgBox("La dirección inicial no puede ser mayor que la final =)")
                 Return
             End If
-            time = cola - cabeza
             Call inserting(cabeza, Caja_texto6.Text, Caja_texto.Text)
             Call punteros()
         End If
@@ -464,7 +457,6 @@ Public Class FF5e
                 MsgBox("La dirección inicial no puede ser mayor que la final =)")
                 Return
             End If
-            time = cola - cabeza
             Call inserting(cabeza, Caja_texto6.Text, Caja_texto.Text)
             Call punteros()
         End If
@@ -500,7 +492,6 @@ Public Class FF5e
         End If
         Dim cabeza As Long
         Dim cola As Long
-        Dim time As Integer
         If txtbloque_actual.Text = 1 Then
             cabeza = 2163200
             cola = 2227734
@@ -508,21 +499,18 @@ Public Class FF5e
                 MsgBox("La dirección inicial no puede ser mayor que la final =)")
                 Return
             End If
-            time = cola - cabeza
             Call inserting(cabeza, Caja_texto6.Text, Caja_texto.Text)
             Call punteros()
         End If
         If txtbloque_actual.Text = 2 Then
             cabeza = 2228736
             cola = 2293245
-            time = cola - cabeza
             Call inserting(cabeza, Caja_texto6.Text, Caja_texto.Text)
             Call punteros()
         End If
         If txtbloque_actual.Text = 3 Then
             cabeza = 2294272
             cola = 2322873
-            time = cola - cabeza
             Call inserting(cabeza, Caja_texto6.Text, Caja_texto.Text)
             Call punteros()
         End If
@@ -571,7 +559,6 @@ Public Class FF5e
         End If
         Dim i As Integer
         script_original = abrir1.FileName
-        abrirtemp = abrir1.FileName
         If (script_original <> "") Then
             FileOpen(1, script_original, OpenMode.Input)
             If (script_original = "") Then
@@ -739,8 +726,7 @@ Private Sub no_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 End Sub
 
     Private Sub AcercaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcercaToolStripMenuItem.Click
-        Dim Saber As String
-        Saber = MsgBox("Programado por: Traductor Ejemplo" & vbCrLf & "Grupo de Traducción Ejemplo" & vbCrLf & vbCrLf & "Website:http//traducciones.example" & vbCrLf & ":)", MsgBoxStyle.Information, "Final Fantasy V editor")
+        MsgBox("Programado por: Traductor Ejemplo" & vbCrLf & "Grupo de Traducción Ejemplo" & vbCrLf & vbCrLf & "Website:http//traducciones.example" & vbCrLf & ":)", MsgBoxStyle.Information, "Final Fantasy V editor")
     End Sub
 
     Private Sub GuardarDUMPEOSDESCRIPTDesdeLaCajaDeInserciónToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GuardarDUMPEOSDESCRIPTDesdeLaCajaDeInserciónToolStripMenuItem.Click

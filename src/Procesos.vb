@@ -1,6 +1,5 @@
 Module Procesos
     Dim hexxa, value As String
-    Dim contador, contador2 As Integer
     Dim cadena_value1(4000), cadena_value2(4000) As String
     Dim maximumS() As String
     Dim cadena_global(900000) As Byte
@@ -17,8 +16,6 @@ Module Procesos
         archi = FreeFile()
         Dim hexa1, hexa2, hexa3, dolar As String
         Dim m, m2, contadorEND, m3 As Integer
-        contador = 0
-        Dim barra As Integer = 1
 
 
 
@@ -71,7 +68,6 @@ Module Procesos
             hexa1 = ""
         Next
         m3 = 0
-        contador2 = 0
 
         For m2 = 0 To Length - 1
             If fulltexto(m2) = "<END>" Then
@@ -145,9 +141,8 @@ Module Procesos
         Dim K, s2, s4 As String
         Dim k2, c1, c2 As String
         Dim a2, a1, a3, L, b22 As Long
-        Dim p1, p3, mihexax1, mihexax2, a As Integer
+        Dim p1, p3, mihexax1, mihexax2 As Integer
         Dim corchete, corchete1 As String
-        Dim y As Long
         Dim cadena_insertar As String
         Dim a5, d22 As Long
         Dim s5 As String
@@ -175,7 +170,6 @@ Module Procesos
         ' An insertion that failed before its FileClose may have left number 2 open.
         FileClose(2)
         FileOpen(2, Caja_texto, OpenMode.Binary)
-        a = 0
         a1 = 0
         a3 = 0
 
@@ -189,7 +183,6 @@ Module Procesos
             For b22 = 0 To 4000
                 If K = cadena_value2(b22) Then
 
-                    y = y + 1
                     p3 = "&H" & cadena_value1(b22)
                     ' p3 is an Integer, so the "&H" string becomes the numeric code; only its low
                     ' byte is written, since code moves on by one byte per code.
@@ -224,7 +217,6 @@ Module Procesos
                     If cadena_value2(a1) = Nothing Then Exit For
                     If k2 = cadena_value2(a1) Then
 
-                        y = y + 1
                         p1 = "&H" & cadena_value1(a1)
                         FilePut(2, CByte(p1 And &HFF), code + 1)
                         code += 1
@@ -257,7 +249,6 @@ Module Procesos
                     If cadena_value2(a3) = Nothing Then Exit For
                     If c2 <> cadena_value2(a3) Then
 
-                        y = y + 1
                         p1 = "&H" & c2
                         FilePut(2, CByte(p1 And &HFF), code + 1)
                         code += 1
@@ -283,7 +274,6 @@ Module Procesos
                     If cadena_value2(a2) = Nothing Then Exit For
                     If corchete = cadena_value2(a2) Then
 
-                        y = y + 1
                         ' A "{...}" entry maps to a four-digit code written as two bytes, high
                         ' pair first. For example, "1A2B" is written as 1A then 2B.
                         mihexa1 = Left(cadena_value1(a2), Len(cadena_value1(a2)) - 2)
@@ -310,7 +300,6 @@ Module Procesos
             For L = 0 To 4000
                 If maximumS(a5) = cadena_value2(L) Then
 
-                    y = y + 1
                     p3 = "&H" & cadena_value1(L)
                     FilePut(2, CByte(p3 And &HFF), code + 1)
                     code += 1
@@ -402,7 +391,7 @@ Module Procesos
         FileClose(1)
 
 
-        MsgBox("¡¡¡¡¡Acabas de recalcular los punteros de tu ROM de Final Fantasy V!!!!!") : Dim fin As Byte : fin = 1
+        MsgBox("¡¡¡¡¡Acabas de recalcular los punteros de tu ROM de Final Fantasy V!!!!!")
         FF5e = Nothing
 
     End Sub

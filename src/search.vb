@@ -10,7 +10,6 @@ Public Class search
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         posicion1a = 1
         posicion2a = 1
-        Dim mensaje As String
 
         With FF5e
             If Option1.Checked Then
@@ -18,7 +17,7 @@ Public Class search
                 ' If the text is not empty, an empty word counts as found at position 1, with
                 ' nothing selected.
                 If InStr(posicion1a, FF5e.txtmodificado.Text, txtpalabra.Text) > 0 Then
-                    mensaje = MsgBox("Encontré 1 palabra" & vbNewLine, MsgBoxStyle.Information)
+                    MsgBox("Encontré 1 palabra" & vbNewLine, MsgBoxStyle.Information)
                     posicion1 = InStr(posicion1a, FF5e.txtmodificado.Text, txtpalabra.Text)
                     ' InStr counts from 1 and SelectionStart from 0, so a match at the first
                     ' character gives 1 and selects from 0.
@@ -32,7 +31,7 @@ Public Class search
             If Option2.Checked Then
                 .txtscript_ingles.Focus()
                 If InStr(posicion2a, FF5e.txtscript_ingles.Text, txtpalabra.Text) > 0 Then
-                    mensaje = MsgBox("Encontré 1 palabra" & vbNewLine, MsgBoxStyle.Information)
+                    MsgBox("Encontré 1 palabra" & vbNewLine, MsgBoxStyle.Information)
                     posicion2 = InStr(posicion2a, FF5e.txtscript_ingles.Text, txtpalabra.Text)
                     FF5e.txtscript_ingles.SelectionStart = posicion2 - 1
                     FF5e.txtscript_ingles.SelectionLength = Len(txtpalabra.Text)
