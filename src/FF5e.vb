@@ -307,10 +307,8 @@ Public Class FF5e
     End Sub
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
-        Dim copiado As String
-        copiado = txtscript_ingles.Text
         txtmodificado.Focus()
-        txtmodificado.Text = copiado
+        txtmodificado.Text = txtscript_ingles.Text
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
@@ -387,10 +385,8 @@ Public Class FF5e
         If guardar.FileName = "" Then
             Return
         End If
-        Dim stemp As String
-        stemp = guardar.FileName
         script_modificado = guardar.FileName
-        If stemp <> "" Then
+        If script_modificado <> "" Then
             FileOpen(1, script_modificado, OpenMode.Output)
             ' Print adds no line break, so entries are written back to back; each already carries
             ' its own breaks from parsing.
@@ -572,7 +568,6 @@ Public Class FF5e
             numero_dialogos = 0
             back.Enabled = False
             linea_de_texto = ""
-            Dim lenx2 As Integer
             Do While (EOF(1) = False)
                 If (InStr(linea_de_texto, codigo) <> 0) Then
                     numero_dialogos = numero_dialogos + 1
@@ -587,8 +582,7 @@ Public Class FF5e
                     ' A line ending in the marker is kept for the next pass to count, unless it is
                     ' the bare five-character marker. Any other line is replaced by the next one.
                     If (Microsoft.VisualBasic.Right(linea_de_texto, 5) = codigo) And (linea_de_texto <> "") Then
-                        lenx2 = Len(linea_de_texto)
-                        If lenx2 <= 5 Then
+                        If Len(linea_de_texto) <= 5 Then
                             linea_de_texto = LineInput(1)
                         End If
                     Else

@@ -5,13 +5,11 @@ Module Procesos
     Dim cadena_global(900000) As Byte
     Public Function Visualizar(ByVal code As Long, ByVal Caja_texto As String, ByVal Length As Long) As String
 
-        Dim FF5e As FF5e = My.Forms.FF5e
         Dim mibyte2 As Byte
         Dim archi As Integer
         Dim mibyte As Byte
         Dim cadena_temporal(Length) As Byte
         Dim fulltexto(Length) As String
-        Dim e As Integer
         Dim x, y As Long
         archi = FreeFile()
         Dim hexa1, hexa2, hexa3, dolar As String
@@ -33,9 +31,7 @@ Module Procesos
         For y = 0 To Length - 1
             mibyte = cadena_global(y)
             hexa1 = Hex(mibyte)
-            e = y
-            e = e + 1
-            mibyte2 = cadena_global(e)
+            mibyte2 = cadena_global(y + 1)
             hexa2 = Hex(mibyte2)
 
             ' Hex gives no leading zero, so 5 becomes "5". It is padded to "05" to match the
@@ -84,11 +80,9 @@ Module Procesos
         ' TextBox1 receives the number of <END> markers found.
         FF5e.TextBox1.Text = m3
 
-        FF5e = Nothing
     End Function
     Public Sub loadtabla()
 
-        Dim FF5e As FF5e = My.Forms.FF5e
         Dim leer2 As String
         Dim archi As Integer
         Dim pa1 As String
@@ -136,7 +130,6 @@ Module Procesos
     Public Function inserting(ByVal code As Long, ByVal Caja_texto2 As String, ByVal Caja_texto As String) As String
 
 
-        Dim FF5e As FF5e = My.Forms.FF5e
         Dim mihexa2, mihexa1 As Object
         Dim K, s2, s4 As String
         Dim k2, c1, c2 As String
@@ -144,7 +137,7 @@ Module Procesos
         Dim p1, p3, mihexax1, mihexax2 As Integer
         Dim corchete, corchete1 As String
         Dim cadena_insertar As String
-        Dim a5, d22 As Long
+        Dim a5 As Long
         Dim s5 As String
         FileOpen(1, Caja_texto2, OpenMode.Input)
 
@@ -175,8 +168,7 @@ Module Procesos
 
         ' The loop stops one short so that maximumS(a5 + 1) always exists for the pair K.
         For a5 = 0 To UBound(maximumS) - 1
-            d22 = a5 + 1
-            s4 = maximumS(d22)
+            s4 = maximumS(a5 + 1)
             s2 = maximumS(a5)
             K = s2 & s4
 
@@ -314,7 +306,6 @@ Module Procesos
         MsgBox("¡¡Acabas de insertar tu script exitosamente, por favor espere...!!")
 
 
-        FF5e = Nothing
     End Function
     'recalcular punteros.....
     Public Sub punteros()
@@ -325,7 +316,6 @@ Module Procesos
         Dim pp1, j_forzar As Long
         Dim bloque As Integer
         Dim vacio As Byte
-        Dim FF5e As FF5e = My.Forms.FF5e
         If FF5e.Caja_texto.Text = "" Then
             MsgBox("No hay una ROM de Final Fantasy V hackeada al español en memoria")
             Return
@@ -392,7 +382,6 @@ Module Procesos
 
 
         MsgBox("¡¡¡¡¡Acabas de recalcular los punteros de tu ROM de Final Fantasy V!!!!!")
-        FF5e = Nothing
 
     End Sub
 End Module
