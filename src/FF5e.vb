@@ -140,10 +140,7 @@ Public Class FF5e
             MsgBox("La dirección inicial no puede ser mayor que la final =)")
             Return
         End If
-        Dim time As Integer
-        ' time is the span between the two addresses: 2227736 - 2163200 = 64536.
-        time = cola - cabeza
-        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, time)
+        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, cola - cabeza)
         MsgBox("¡¡Has Dumpeado el primer bloque de texto en la Caja!!")
 
     End Sub
@@ -173,9 +170,7 @@ Public Class FF5e
             MsgBox("La dirección inicial no puede ser mayor que la final =)")
             Return
         End If
-        Dim time As Integer
-        time = cola - cabeza
-        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, time)
+        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, cola - cabeza)
         MsgBox("¡¡Has Dumpeado el segundo bloque de texto en la Caja!!")
     End Sub
 
@@ -204,9 +199,7 @@ Public Class FF5e
             MsgBox("La dirección inicial no puede ser mayor que la final =)")
             Return
         End If
-        Dim time As Integer
-        time = cola - cabeza
-        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, time)
+        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, cola - cabeza)
         MsgBox("¡¡Has Dumpeado el tercer bloque de texto en la Caja!!")
     End Sub
 
@@ -235,9 +228,7 @@ Public Class FF5e
             MsgBox("La dirección inicial no puede ser mayor que la final =)")
             Return
         End If
-        Dim time As Integer
-        time = cola - cabeza
-        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, time)
+        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, cola - cabeza)
         MsgBox("¡¡Has Dumpeado el bloque miscelania de texto en la Caja!!")
 
     End Sub
@@ -267,9 +258,7 @@ Public Class FF5e
             MsgBox("La dirección inicial no puede ser mayor que la final =)")
             Return
         End If
-        Dim time As Integer
-        time = cola - cabeza
-        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, time)
+        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, cola - cabeza)
         MsgBox("¡¡Has Dumpeado el bloque miscelania2 de texto en la Caja!!")
 
     End Sub
@@ -299,9 +288,7 @@ Public Class FF5e
             MsgBox("La dirección inicial no puede ser mayor que la final =)")
             Return
         End If
-        Dim time As Integer
-        time = cola - cabeza
-        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, time)
+        txtmodificado1.Text = Visualizar(cabeza, Caja_texto.Text, cola - cabeza)
         MsgBox("¡¡Has Dumpeado el bloque miscelania3 de texto en la Caja!!")
 
     End Sub
