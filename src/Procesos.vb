@@ -79,7 +79,6 @@ Module Procesos
         Next
         ' TextBox1 receives the number of <END> markers found.
         FF5e.TextBox1.Text = m3
-
     End Function
     Public Sub loadtabla()
 
@@ -304,8 +303,6 @@ Module Procesos
 
 
         MsgBox("¡¡Acabas de insertar tu script exitosamente, por favor espere...!!")
-
-
     End Function
     'recalcular punteros.....
     Public Sub punteros()
